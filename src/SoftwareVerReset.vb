@@ -20,8 +20,13 @@ Public Class SoftwareVerReset
         Dim regKey As RegistryKey
 
         'This Code is used to display the Version Number for Script Assist
-        regKey = Registry.LocalMachine.OpenSubKey("Software").OpenSubKey("Wise Solutions").OpenSubKey("WiseUpdate").OpenSubKey("Apps").OpenSubKey("Script Assist")
+        regKey = Registry.LocalMachine.OpenSubKey("Software\Wise Solutions\WiseUpdate\Apps\Script Assist")
+        If regKey Is Nothing Then
+            MsgBox("Script Assist is not installed on this machine.")
+            Exit Sub
+        End If
         txt = regKey.GetValue("Version")
+        regKey.Close()
 
         ' The reset button starts disabled, so a reset is only possible after the version has
         ' been read here once.
@@ -47,10 +52,19 @@ Public Class SoftwareVerReset
 
         ' Opening with True gives a writable key; SetValue throws on a key opened read-only,
         ' and writing under LocalMachine needs rights to this key.
-        regKey = Registry.LocalMachine.OpenSubKey("Software").OpenSubKey("Wise Solutions").OpenSubKey("WiseUpdate").OpenSubKey("Apps").OpenSubKey("Script Assist", True)
+        Try
+            regKey = Registry.LocalMachine.OpenSubKey("Software\Wise Solutions\WiseUpdate\Apps\Script Assist", True)
+        Catch ex As System.Security.SecurityException
+            regKey = Nothing
+        End Try
+        If regKey Is Nothing Then
+            MsgBox("Your Script Assist Version Number could not be changed: it is not installed, or you need to run this as an administrator.")
+            Exit Sub
+        End If
         ' Written as a string, so the stored value is text. The all-zero version is lower than
         ' any release, so the updater will accept an upgrade.
         regKey.SetValue("Version", "00.00.000")
+        regKey.Close()
 
         ' From here on the box shows a status, not a version.
         txtSAVer.Text = "Version has been Reset"
@@ -69,8 +83,13 @@ Public Class SoftwareVerReset
         'And inserts the version number in to the txtCAVer Textbox
 
         'This Code is used to display the Version Number for Compound Assist
-        regKey = Registry.LocalMachine.OpenSubKey("Software").OpenSubKey("Wise Solutions").OpenSubKey("WiseUpdate").OpenSubKey("Apps").OpenSubKey("Compound Assist")
+        regKey = Registry.LocalMachine.OpenSubKey("Software\Wise Solutions\WiseUpdate\Apps\Compound Assist")
+        If regKey Is Nothing Then
+            MsgBox("Compound Assist is not installed on this machine.")
+            Exit Sub
+        End If
         txt = regKey.GetValue("Version")
+        regKey.Close()
 
         txtCAVer.Text = txt
         'enables btnCAReset so that the user can reset the Version Number.
@@ -82,9 +101,18 @@ Public Class SoftwareVerReset
         'Used to change Compound Assist Version Number
         Dim regKey As RegistryKey
 
-        regKey = Registry.LocalMachine.OpenSubKey("Software").OpenSubKey("Wise Solutions").OpenSubKey("WiseUpdate").OpenSubKey("Apps").OpenSubKey("Compound Assist", True)
+        Try
+            regKey = Registry.LocalMachine.OpenSubKey("Software\Wise Solutions\WiseUpdate\Apps\Compound Assist", True)
+        Catch ex As System.Security.SecurityException
+            regKey = Nothing
+        End Try
+        If regKey Is Nothing Then
+            MsgBox("Your Compound Assist Version Number could not be changed: it is not installed, or you need to run this as an administrator.")
+            Exit Sub
+        End If
         ' The same zero version as for Script Assist.
         regKey.SetValue("Version", "00.00.000")
+        regKey.Close()
 
         txtCAVer.Text = "Version has been Reset"
 

@@ -79,4 +79,21 @@ Public Class SoftwareVerResetTests
             Assert.Equal("Version has been Reset", Find(form, box).Text)
         End Using
     End Sub
+
+    <Theory>
+    <InlineData("Script Assist", "btnSAFind", "txtSAVer", "btnSAReset")>
+    <InlineData("Compound Assist", "btnCAVer", "txtCAVer", "btnCAReset")>
+    Public Sub AMissingKeyIsReportedAndNothingIsWritten(ByVal app As String, ByVal getButton As String, ByVal box As String, ByVal reset As String)
+        SetVersion(app, "04.02.117")
+        Using form As New SoftwareVerReset()
+            form.Show()
+            CType(Find(form, getButton), Button).PerformClick()
+            Registry.LocalMachine.DeleteSubKeyTree(Apps & app)
+            Assert.Equal(1, CloseOthersDuring(form, Sub() CType(Find(form, reset), Button).PerformClick()))
+            Assert.Null(Registry.LocalMachine.OpenSubKey(Apps & app))
+            Assert.Equal("04.02.117", Find(form, box).Text)
+            Assert.Equal(1, CloseOthersDuring(form, Sub() CType(Find(form, getButton), Button).PerformClick()))
+            Assert.Equal("", Find(form, box).Text)
+        End Using
+    End Sub
 End Class
