@@ -12,7 +12,7 @@ Public Class SoftwareVerReset
     End Sub
 
     'This code is used to find the Version of Script Assist via the Registry
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSAFind.Click
+    Private Sub btnSAFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSAFind.Click
         Dim txt As String
         ' Cleared first so that an earlier reading is not left showing if this lookup fails.
         txtSAVer.Text = ""
@@ -46,7 +46,7 @@ Public Class SoftwareVerReset
     End Sub
 
     'Button used to change Version Number for Script Assist.
-    Private Sub btnSAChng_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSAReset.Click
+    Private Sub btnSAReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSAReset.Click
         'Used to change Script Assist Version Number
         Dim regKey As RegistryKey
 
