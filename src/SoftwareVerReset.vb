@@ -69,7 +69,7 @@ Public Class SoftwareVerReset
         ' From here on the box shows a status, not a version.
         txtSAVer.Text = "Version has been Reset"
 
-        MsgBox("Your Script Assist Version Number has been changed, you may proceed to upgrade.".ToString)
+        MsgBox("Your Script Assist Version Number has been changed, you may proceed to upgrade.")
 
     End Sub
 
@@ -116,6 +116,6 @@ Public Class SoftwareVerReset
 
         txtCAVer.Text = "Version has been Reset"
 
-        MsgBox("Your Compound Assist Version Number has been changed, you may proceed to upgrade.".ToString)
+        MsgBox("Your Compound Assist Version Number has been changed, you may proceed to upgrade.")
     End Sub
 End Class
